@@ -1,0 +1,5 @@
+Module AppGlobals
+    Public Settings As AppSettings
+    Public StartupArgs As String()
+    Public Counter As Integer = 0
+End Module
