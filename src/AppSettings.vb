@@ -43,4 +43,44 @@ Partial Public NotInheritable Class AppSettings
         Read()
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' Loads the settings file, one "Name=Value" line an entry.
+    ''' </summary>
+    Public Sub Read()
+        Entries = New List(Of String)(File.ReadAllLines(ConfigFile))
+    End Sub
+
+    Private Function IndexOf(ByVal Name As Name) As Integer
+        Return Entries.FindIndex(Function(entry) entry.StartsWith(Name.ToString() & "="))
+    End Function
+
+    ''' <summary>
+    ''' The value stored under Name, or an empty string when there is none.
+    ''' </summary>
+    Public Function Opt(ByVal Name As Name) As String
+        Dim i As Integer = IndexOf(Name)
+        If i = -1 Then Return String.Empty
+        Return Entries(i).Substring(Name.ToString().Length + 1)
+    End Function
+
+    ''' <summary>
+    ''' Stores the value and writes the settings file at once.
+    ''' </summary>
+    Public Sub SaveOption(ByVal Name As Name, ByVal Value As String)
+        Dim i As Integer = IndexOf(Name)
+        If i = -1 Then
+            Entries.Add(Name.ToString() & "=" & Value)
+        Else
+            Entries(i) = Name.ToString() & "=" & Value
+        End If
+        File.WriteAllLines(ConfigFile, Entries)
+    End Sub
+
+    ''' <summary>
+    ''' Stores the value only when the setting is not in the file yet.
+    ''' </summary>
+    Public Sub CreateDefaultOption(ByVal Name As Name, ByVal Value As String)
+        If IndexOf(Name) = -1 Then SaveOption(Name, Value)
+    End Sub
 End Class

@@ -69,7 +69,7 @@ Public NotInheritable Class UpdateChecker
 
                 Try
                     ' Try and save to app data folder
-                    SaveInPath = My.Computer.FileSystem.GetParentPath(Settings.GetValue(AppSettings.Name.Update_SaveFile))
+                    SaveInPath = My.Computer.FileSystem.GetParentPath(Settings.Opt(AppSettings.Name.Update_SaveFile))
 
                     UpdateFound = Directory.Exists(SaveInPath)
                     If UpdateFound = True Then
@@ -86,7 +86,7 @@ Public NotInheritable Class UpdateChecker
 
                     If UpdateFound = True Then
                         SavedTo = dlgSave.FileName
-                        Settings.SetValue(AppSettings.Name.Update_SaveFile, dlgSave.FileName)
+                        Settings.SaveOption(AppSettings.Name.Update_SaveFile, dlgSave.FileName)
                         My.Computer.Network.DownloadFile(DownloadLink, dlgSave.FileName, String.Empty, String.Empty, True, 30000, True)
                         MsgBox(My.Application.Info.Title & ResourceStrings.GetString(478750764) & LatestVersion & ResourceStrings.GetString(478751186) & SavedTo, MsgBoxStyle.Information)
                     End If

@@ -78,9 +78,9 @@ Public Class frmAddFolder
 
             ' Settings are saved only after a successful add; on an error they keep their earlier
             ' values.
-            AppGlobals.Settings.SetXmlProperty(AppSettings.Name.AddFolder_LastFolder, Me.TxtFolder.Text)
-            AppGlobals.Settings.SetXmlProperty(AppSettings.Name.AddFolder_FilePattern, Me.TxtFilePattern.Text)
-            AppGlobals.Settings.SetXmlProperty(AppSettings.Name.AddFolder_IncludeSubFolders, Me.ChkIncludeSubfolders.Checked)
+            AppGlobals.Settings.SaveOption(AppSettings.Name.AddFolder_LastFolder, Me.TxtFolder.Text)
+            AppGlobals.Settings.SaveOption(AppSettings.Name.AddFolder_FilePattern, Me.TxtFilePattern.Text)
+            AppGlobals.Settings.SaveOption(AppSettings.Name.AddFolder_IncludeSubFolders, Me.ChkIncludeSubfolders.Checked)
 
             Result = MsgBox(Format(NumberOfFilesAdded, "0") & " files was added." & vbCrLf _
                           & Format(AppGlobals.Counter, "0") & " files in total was found." _

@@ -88,7 +88,7 @@ Partial Public Class frmMain
         ' Add files view icons
         Me.imgList_Files.Images.Add(Icons.iconDirOpen)
         Me.imgList_Files.Images.Add(Icons.iconError)
-        frmAbout.picIcon.Image = CType(Icons.iconFCR.ToBitmap, System.Drawing.Image)
+        frmAbout.IconBox.Image = CType(Icons.iconFCR.ToBitmap, System.Drawing.Image)
 
         Try
             ' Without settings the form cannot run, so a failure here ends the application.
@@ -118,9 +118,9 @@ Partial Public Class frmMain
         Me.cmbMode.SelectedIndex = CInt(AppGlobals.Settings.Opt(AppSettings.Name.Mode))
         Me.txtFind.Text = AppGlobals.Settings.Opt(AppSettings.Name.FindText)
         Me.txtReplace.Text = AppGlobals.Settings.Opt(AppSettings.Name.ReplaceText)
-        frmAddFolder.txtAddFolder_Path.Text = AppGlobals.Settings.Opt(AppSettings.Name.AddFolder_LastFolder)
-        frmAddFolder.txtAddFolder_FilePattern.Text = AppGlobals.Settings.Opt(AppSettings.Name.AddFolder_FilePattern)
-        frmAddFolder.cbAddFolder_IncludeSubfolders.Checked = CBool(AppGlobals.Settings.Opt(AppSettings.Name.AddFolder_IncludeSubFolders))
+        frmAddFolder.TxtFolder.Text = AppGlobals.Settings.Opt(AppSettings.Name.AddFolder_LastFolder)
+        frmAddFolder.TxtFilePattern.Text = AppGlobals.Settings.Opt(AppSettings.Name.AddFolder_FilePattern)
+        frmAddFolder.ChkIncludeSubfolders.Checked = CBool(AppGlobals.Settings.Opt(AppSettings.Name.AddFolder_IncludeSubFolders))
         Me.chkMatchCase.Checked = CBool(AppGlobals.Settings.Opt(AppSettings.Name.MatchCase))
 
         UpdateChecker.StartUpdateCheck(0)
@@ -149,8 +149,8 @@ Partial Public Class frmMain
             Me.lstFiles.Items.Clear()
 
             ' Remove the error forms from memory
-            frmErrorLog.Dispose()
-            frmDisplayErrorsMeld.Dispose()
+            frmErrors.Dispose()
+            frmItemDetails.Dispose()
 
             e.Cancel = False
         End If
@@ -595,17 +595,17 @@ Partial Public Class frmMain
 
         Dim strTag As String = Me.lstFiles.SelectedItems(0).Tag.ToString()
         If strTag <> String.Empty Then
-            frmDisplayErrorsMeld.Text = System.IO.Path.GetFileName(Me.lstFiles.SelectedItems(0).Text)
-            frmDisplayErrorsMeld.rtb2Err.Text = strTag
+            frmItemDetails.Text = System.IO.Path.GetFileName(Me.lstFiles.SelectedItems(0).Text)
+            frmItemDetails.TxtDetails.Text = strTag
 
-            If frmDisplayErrorsMeld.Visible Then
-                If frmDisplayErrorsMeld.WindowState = FormWindowState.Minimized Then
-                    frmDisplayErrorsMeld.WindowState = FormWindowState.Normal
+            If frmItemDetails.Visible Then
+                If frmItemDetails.WindowState = FormWindowState.Minimized Then
+                    frmItemDetails.WindowState = FormWindowState.Normal
                 End If
 
-                frmDisplayErrorsMeld.Activate()
+                frmItemDetails.Activate()
             Else
-                frmDisplayErrorsMeld.Show(Me)
+                frmItemDetails.Show(Me)
             End If
         End If
     End Sub
@@ -919,7 +919,7 @@ Partial Public Class frmMain
                     lvi.ImageIndex = 1
                     intErrors += 1
 
-                    frmErrorLog.txtLog.Text &= ResourceStrings.GetString(478748915) & lvi.Text & ResourceStrings.GetString(478748887) & exc.Message & ResourceStrings.GetString(478748857)
+                    frmErrors.TxtErrors.Text &= ResourceStrings.GetString(478748915) & lvi.Text & ResourceStrings.GetString(478748887) & exc.Message & ResourceStrings.GetString(478748857)
                 End Try
 
                 Me.PB.PerformStep()
@@ -947,7 +947,7 @@ Partial Public Class frmMain
             Me.btnGo.Text = "Working.."
             Me.lstFiles.AllowDrop = False
 
-            frmErrorLog.Text = ResourceStrings.GetString(478748803) + CStr(intErrors) + ")"
+            frmErrors.Text = ResourceStrings.GetString(478748803) + CStr(intErrors) + ")"
 
             If blnStop Then
                 Me.lblStatus.Text = ResourceStrings.GetString(478748828)
@@ -968,7 +968,7 @@ Partial Public Class frmMain
 
                 MsgBox(Me.lblStatus.Text, MsgBoxStyle.Exclamation, ResourceStrings.GetString(478748680))
 
-                frmErrorLog.Show(Me)
+                frmErrors.Show(Me)
             Else
                 Me.lblStatus.Text &= "."
 
@@ -1001,8 +1001,8 @@ Partial Public Class frmMain
             Me.lblStatus.Text = "Waiting.."
             Me.lblStatus.ForeColor = Color.Black
             Me.lblStatus.Cursor = Cursors.Default
-            frmErrorLog.Text = "Error Log"
-            frmErrorLog.txtLog.Text = String.Empty
+            frmErrors.Text = "Error Log"
+            frmErrors.TxtErrors.Text = String.Empty
 
             For Each lvi As ListViewItem In Me.lstFiles.Items
                 ' Change the color if file has been proccessed
@@ -1052,14 +1052,14 @@ Partial Public Class frmMain
 #Region "STATUS LABEL"
     Private Sub lblStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblStatus.Click
         If Me.lblStatus.Cursor = Cursors.Hand Then
-            If frmErrorLog.Visible Then
-                If frmErrorLog.WindowState = FormWindowState.Minimized Then
-                    frmErrorLog.WindowState = FormWindowState.Normal
+            If frmErrors.Visible Then
+                If frmErrors.WindowState = FormWindowState.Minimized Then
+                    frmErrors.WindowState = FormWindowState.Normal
                 End If
 
-                frmErrorLog.Activate()
+                frmErrors.Activate()
             Else
-                frmErrorLog.Show(Me)
+                frmErrors.Show(Me)
             End If
         End If
     End Sub
@@ -1100,7 +1100,7 @@ Partial Public Class frmMain
         Me.Cursor = Cursors.WaitCursor
 
         ' Opens the Options dialog on its first tab.
-        frmOptions.tabOptions.SelectedIndex = 0
+        frmOptions.TabControl1.SelectedIndex = 0
         Dim dr As Windows.Forms.DialogResult = frmOptions.ShowDialog
 
         Me.Cursor = Cursors.Default

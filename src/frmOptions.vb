@@ -11,10 +11,10 @@ Public Class frmOptions
 
     Private Sub frmOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         'set defaults
-        Me.cmbDefaultClickAction.SelectedIndex = CInt(AppGlobals.Settings.GetProcessOptionValue(AppSettings.Name.DefaultClickAction))
+        Me.cmbDefaultClickAction.SelectedIndex = CInt(AppGlobals.Settings.Opt(AppSettings.Name.DefaultClickAction))
         Me.cmbDefaultClickAction.Select()
 
-        Me.chkIgnoreFileExtensions.Checked = CBool(AppGlobals.Settings.GetProcessOptionValue(AppSettings.Name.IgnoreFileExtensions))
+        Me.chkIgnoreFileExtensions.Checked = CBool(AppGlobals.Settings.Opt(AppSettings.Name.IgnoreFileExtensions))
         ' Set directly because CheckedChanged does not fire when the loaded value equals the
         ' current one.
         Me.GroupBox2.Enabled = Me.chkIgnoreFileExtensions.Checked
@@ -22,7 +22,7 @@ Public Class frmOptions
 
         ' Stored as one comma-separated string, for example ".txt,.log". An extension containing a
         ' comma would split into two on reload.
-        Dim extensions() As String = AppGlobals.Settings.GetProcessOptionValue(AppSettings.Name.FileExtensionsToIgnore).Split(","c)
+        Dim extensions() As String = AppGlobals.Settings.Opt(AppSettings.Name.FileExtensionsToIgnore).Split(","c)
 
         If Not IsNothing(extensions) Then
 
@@ -39,7 +39,7 @@ Public Class frmOptions
         Me.Cursor = Cursors.WaitCursor
 
         ' Saved as the index. Its order must match the combo items and the Select Case below.
-        AppGlobals.Settings.SetProcessOptionValue(AppSettings.Name.DefaultClickAction, CStr(Me.cmbDefaultClickAction.SelectedIndex))
+        AppGlobals.Settings.SaveOption(AppSettings.Name.DefaultClickAction, CStr(Me.cmbDefaultClickAction.SelectedIndex))
 
         Dim extensions As String = String.Empty
 
@@ -52,11 +52,11 @@ Public Class frmOptions
             extensions = extensions.TrimEnd(","c)
         End If
 
-        AppGlobals.Settings.SetProcessOptionValue(AppSettings.Name.FileExtensionsToIgnore, extensions)
-        AppGlobals.Settings.SetProcessOptionValue(AppSettings.Name.IgnoreFileExtensions, CStr(Me.chkIgnoreFileExtensions.Checked))
+        AppGlobals.Settings.SaveOption(AppSettings.Name.FileExtensionsToIgnore, extensions)
+        AppGlobals.Settings.SaveOption(AppSettings.Name.IgnoreFileExtensions, CStr(Me.chkIgnoreFileExtensions.Checked))
 
         ' Runs after all three values are written.
-        AppGlobals.StartupArgs = AppGlobals.GetProcessOptions()
+        AppGlobals.StartupArgs = AppGlobals.FileExtensionsArray()
 
         Me.Cursor = Cursors.Default
 
