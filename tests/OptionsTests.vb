@@ -1,4 +1,21 @@
 Public Class OptionsTests
+    ''' <summary>
+    ''' Opens a new Options dialog through the given menu item or link, and does what is given once
+    ''' it is shown.
+    ''' </summary>
+    Private Shared Sub ShowOptions(ByVal opener As ToolStripItem, ByVal during As Action(Of frmOptions))
+        Ui.Forms.frmOptions = Nothing
+        Dim options As frmOptions = Ui.Forms.frmOptions
+        AddHandler options.Shown, Sub() during(options)
+        opener.PerformClick()
+    End Sub
+
+    Private Shared Sub AddExtension(ByVal options As frmOptions, ByVal extension As String)
+        options.txtFileExtension.Text = extension
+        options.btnAddFileExtension.Text = "Add"
+        options.btnAddFileExtension.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub OptionsSavesTheExtensionsOnOkAndNothingOnCancel()
         Dim dir As String = Ui.Folder("x.log", "", "y.dll", "")
@@ -8,16 +25,12 @@ Public Class OptionsTests
                 Dim main As frmMain = Ui.Start()
                 AppGlobals.Settings.SaveOption(AppSettings.Name.FileExtensionsToIgnore, ".exe,.dll")
                 AppGlobals.Settings.SaveOption(AppSettings.Name.DefaultClickAction, "2")
-                Ui.Forms.frmOptions = Nothing
-                Dim options As frmOptions = Ui.Forms.frmOptions
-                AddHandler options.Shown,
-                    Sub()
+                ShowOptions(main.mnuOptions,
+                    Sub(options)
                         shown.AddRange(options.lstFileExtensions.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                         shown.Add(CStr(options.cmbDefaultClickAction.SelectedIndex))
                         For Each extension As String In {" ", " .LOG ", ".log"}
-                            options.txtFileExtension.Text = extension
-                            options.btnAddFileExtension.Text = "Add"
-                            options.btnAddFileExtension.PerformClick()
+                            AddExtension(options, extension)
                         Next
                         options.lstFileExtensions.SelectedItems.Clear()
                         options.lstFileExtensions.Items(0).Selected = True
@@ -26,8 +39,7 @@ Public Class OptionsTests
                         shown.AddRange(options.lstFileExtensions.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                         options.cmbDefaultClickAction.SelectedIndex = 0
                         options.btnOK.PerformClick()
-                    End Sub
-                main.mnuOptions.PerformClick()
+                    End Sub)
                 Assert.Equal(".exe,.log", AppGlobals.Settings.Opt(AppSettings.Name.FileExtensionsToIgnore))
                 Assert.Equal("0", AppGlobals.Settings.Opt(AppSettings.Name.DefaultClickAction))
                 AppGlobals.Counter = 0
@@ -35,17 +47,12 @@ Public Class OptionsTests
                 Assert.Equal(1, AppGlobals.Counter)
                 Assert.Equal(Path.Combine(dir, "y.dll"), main.lstFiles.Items(0).Text)
 
-                Ui.Forms.frmOptions = Nothing
-                options = Ui.Forms.frmOptions
-                AddHandler options.Shown,
-                    Sub()
-                        options.txtFileExtension.Text = ".tmp"
-                        options.btnAddFileExtension.Text = "Add"
-                        options.btnAddFileExtension.PerformClick()
+                ShowOptions(main.lblFileExtensions,
+                    Sub(options)
+                        AddExtension(options, ".tmp")
                         options.cmbDefaultClickAction.SelectedIndex = 1
                         options.btnCancel.PerformClick()
-                    End Sub
-                main.lblFileExtensions.PerformClick()
+                    End Sub)
                 Assert.Equal(".exe,.log", AppGlobals.Settings.Opt(AppSettings.Name.FileExtensionsToIgnore))
                 Assert.Equal("0", AppGlobals.Settings.Opt(AppSettings.Name.DefaultClickAction))
             End Sub, DialogResult.Yes)

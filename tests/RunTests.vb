@@ -69,30 +69,45 @@ Public Class RunTests
     End Sub
 
     ''' <summary>
-    ''' Starts the main window with three files, removes the middle one and runs Demo on them.
+    ''' Starts the main window with three files holding "x", lets prepare act on it and the files,
+    ''' and runs Demo for "x".
     ''' </summary>
-    Private Shared Function RunWithAMissingFile(ByRef gone As String) As frmMain
-        Dim dir As String = Ui.Folder("a.txt", "x", "gone.txt", "x", "c.txt", "x")
+    Private Shared Function DemoOnThreeFiles(ByVal prepare As Action(Of frmMain, String()), ByRef files As String()) As frmMain
+        Dim dir As String = Ui.Folder("a.txt", "x", "b.txt", "x", "c.txt", "x")
         Dim main As frmMain = Ui.Start()
-        gone = Path.Combine(dir, "gone.txt")
-        main.AddFiles({Path.Combine(dir, "a.txt"), gone, Path.Combine(dir, "c.txt")})
-        File.Delete(gone)
+        files = {Path.Combine(dir, "a.txt"), Path.Combine(dir, "b.txt"), Path.Combine(dir, "c.txt")}
+        main.AddFiles(files)
         main.txtFind.Text = "x"
+        prepare(main, files)
         main.btnGo.PerformClick()
         Return main
+    End Function
+
+    ''' <summary>
+    ''' Runs Demo on three files and does what is given while the first one is worked on.
+    ''' </summary>
+    Private Shared Function DemoAndDuringIt(ByVal action As Action(Of frmMain), ByRef files As String()) As frmMain
+        Dim done As Boolean
+        Return DemoOnThreeFiles(Sub(main, f) AddHandler main.lblStatus.TextChanged,
+                                    Sub()
+                                        If done Then Return
+                                        done = True
+                                        action(main)
+                                    End Sub, files)
     End Function
 
     <Fact>
     Public Sub AFileThatCannotBeReadIsLoggedAndTheRestRun()
         Dim captions As List(Of String) = Ui.Run(
             Sub()
-                Dim gone As String = Nothing
-                Dim main As frmMain = RunWithAMissingFile(gone)
+                Dim files() As String = Nothing
+                Dim main As frmMain = DemoOnThreeFiles(Sub(m, f) File.Delete(f(1)), files)
+                Dim gone As String = files(1)
                 Assert.Equal(Color.Red, Ui.Item(main, gone).ForeColor)
                 Assert.Equal(1, Ui.Item(main, gone).ImageIndex)
                 Assert.True(Ui.Forms.frmErrors.Visible)
                 Assert.Contains(gone, Ui.Forms.frmErrors.TxtErrors.Text)
-                Assert.Equal({"1", "1", ""}, main.lstFiles.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).OrderByDescending(Function(s) s))
+                Assert.Equal({"1", "", "1"}, files.Select(Function(f) Text(main, f)))
             End Sub, DialogResult.Yes)
         Assert.Equal("[478748680]", captions.Last())
     End Sub
@@ -100,7 +115,7 @@ Public Class RunTests
     <Fact>
     Public Sub ResetClearsTheResultsOfARun()
         Ui.Run(Sub()
-                   Dim main As frmMain = RunWithAMissingFile(Nothing)
+                   Dim main As frmMain = DemoOnThreeFiles(Sub(m, f) File.Delete(f(1)), Nothing)
                    Assert.Equal("Working..", main.btnGo.Text)
                    main.btnGo.PerformClick()
                    For Each item As ListViewItem In main.lstFiles.Items
@@ -115,33 +130,13 @@ Public Class RunTests
                End Sub, DialogResult.Yes)
     End Sub
 
-    ''' <summary>
-    ''' Runs Demo on two files and does what is given while the first one is worked on.
-    ''' </summary>
-    Private Shared Function RunAndDuringIt(ByVal action As Action(Of frmMain), ByRef second As String) As frmMain
-        Dim dir As String = Ui.Folder("a.txt", "x", "b.txt", "x")
-        Dim main As frmMain = Ui.Start()
-        Dim done As Boolean
-        second = Path.Combine(dir, "b.txt")
-        main.AddFiles({Path.Combine(dir, "a.txt"), second})
-        main.txtFind.Text = "x"
-        AddHandler main.lblStatus.TextChanged, Sub()
-                                                   If done Then Return
-                                                   done = True
-                                                   action(main)
-                                               End Sub
-        main.btnGo.PerformClick()
-        Return main
-    End Function
-
     <Fact>
     Public Sub StopEndsTheRunBeforeTheNextFile()
         Dim captions As List(Of String) = Ui.Run(
             Sub()
-                Dim second As String = Nothing
-                Dim main As frmMain = RunAndDuringIt(Sub(m) m.btnGo.PerformClick(), second)
-                Assert.Equal("", Text(main, second))
-                Assert.Equal(1, main.lstFiles.Items.Cast(Of ListViewItem).Count(Function(i) i.SubItems(1).Text = "1"))
+                Dim files() As String = Nothing
+                Dim main As frmMain = DemoAndDuringIt(Sub(m) m.btnGo.PerformClick(), files)
+                Assert.Equal({"1", "", ""}, files.Select(Function(f) Text(main, f)))
                 Assert.StartsWith("[478748828]", main.lblStatus.Text)
             End Sub, DialogResult.Yes)
         Assert.Equal(3, captions.Count)
@@ -151,11 +146,11 @@ Public Class RunTests
     Public Sub ClosingDuringARunIsRefused()
         Dim captions As List(Of String) = Ui.Run(
             Sub()
-                Dim second As String = Nothing
-                Dim main As frmMain = RunAndDuringIt(Sub(m) m.Close(), second)
+                Dim files() As String = Nothing
+                Dim main As frmMain = DemoAndDuringIt(Sub(m) m.Close(), files)
                 Assert.False(main.IsDisposed)
                 Assert.True(main.Visible)
-                Assert.Equal("1", Text(main, second))
+                Assert.Equal({"1", "1", "1"}, files.Select(Function(f) Text(main, f)))
             End Sub, DialogResult.Yes)
         Assert.Equal("[478755610]", captions(1))
     End Sub
