@@ -69,10 +69,11 @@ Partial Public NotInheritable Class AppSettings
     ''' </summary>
     Public Sub SaveOption(ByVal Name As Name, ByVal Value As String)
         Dim i As Integer = IndexOf(Name)
+        Dim line As String = Name.ToString() & "=" & Value
         If i = -1 Then
-            Entries.Add(Name.ToString() & "=" & Value)
+            Entries.Add(line)
         Else
-            Entries(i) = Name.ToString() & "=" & Value
+            Entries(i) = line
         End If
         File.WriteAllLines(ConfigFile, Entries)
     End Sub
