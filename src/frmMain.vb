@@ -651,14 +651,15 @@ Partial Public Class frmMain
 #Region "READ FILE CONTENT ENCODING"
     ''' <summary>
     ''' Picks the encoding used to write a file back, based on its first two to four bytes. The
-    ''' result is ASCII when the file is shorter than two bytes or no signature matches. It is
+    ''' result is UTF-8 without a signature, as ReadAllText reads such a file, when the file is
+    ''' shorter than two bytes or no signature matches. It is
     ''' Nothing for signatures that are recognised but not supported, and the caller treats Nothing
     ''' as an error.
     ''' </summary>
     Private Function CheckFileEncoding(ByVal filename As String) As System.Text.Encoding
         Dim source As IO.FileStream = IO.File.OpenRead(filename)
         Dim abBom() As Byte = Nothing
-        Dim fileEncoding As System.Text.Encoding = System.Text.Encoding.ASCII
+        Dim fileEncoding As System.Text.Encoding = New System.Text.UTF8Encoding(False)
 
         'Detect BOMs in Byte Array and return encoding
         If source.Length >= 4 Then

@@ -36,7 +36,7 @@ Public Class RunTests
 
     <Fact>
     Public Sub ReplaceRewritesOnlyTheFilesWithHits()
-        Dim dir As String = Ui.Folder("a.txt", "go Go", "b.txt", "bar")
+        Dim dir As String = Ui.Folder("a.txt", "go Go é", "b.txt", "bar")
         Dim a As String = Path.Combine(dir, "a.txt"), b As String = Path.Combine(dir, "b.txt")
         File.SetLastWriteTimeUtc(b, New DateTime(2000, 1, 1))
         Dim main As frmMain = Nothing
@@ -57,13 +57,13 @@ Public Class RunTests
                 Assert.Equal("&Replace", main.btnGo.Text)
             End Sub, DialogResult.No)
         Assert.Equal({"[478756488]", "[478756431]", "[478756352]", "Replace Mode"}, refusals)
-        Assert.Equal("go Go", File.ReadAllText(a))
+        Assert.Equal("go Go é", File.ReadAllText(a))
 
         Ui.Run(Sub()
                    main.btnGo.PerformClick()
                    Assert.Equal("2", Text(main, a))
                End Sub, DialogResult.Yes)
-        Assert.Equal("gogo gogo", File.ReadAllText(a))
+        Assert.Equal("gogo gogo é", File.ReadAllText(a))
         Assert.Equal("bar", File.ReadAllText(b))
         Assert.Equal(New DateTime(2000, 1, 1), File.GetLastWriteTimeUtc(b))
     End Sub
