@@ -291,45 +291,47 @@ Partial Public Class frmMain
         Me.lstFiles.BeginUpdate()
 
 
-        For Each strFile As String In strFiles
-            If System.IO.Directory.Exists(strFile) Then
-                ' AddFolder returns the files added from that folder. One is taken off here
-                ' because the folder's own entry is also counted in strFiles.Length below. For
-                ' example, one dropped folder holding 3 files gives (3 - 1) + (1 - 0) = 3.
-                intAddedFiles += AddFolder(strFile) - 1
-            Else
-                ' We can add individual files
-                ' ... check to see if we need to ignore file
-                If (btmp) Then
-                    Dim blnIsInvalidFileExtension As Boolean = False
+        Try
+            For Each strFile As String In strFiles
+                If System.IO.Directory.Exists(strFile) Then
+                    ' AddFolder returns the files added from that folder. One is taken off here
+                    ' because the folder's own entry is also counted in strFiles.Length below. For
+                    ' example, one dropped folder holding 3 files gives (3 - 1) + (1 - 0) = 3.
+                    intAddedFiles += AddFolder(strFile) - 1
+                Else
+                    ' We can add individual files
+                    ' ... check to see if we need to ignore file
+                    If (btmp) Then
+                        Dim blnIsInvalidFileExtension As Boolean = False
 
-                    ' The lower-cased path is compared with "." plus each entry. An entry only
-                    ' matches when it is lower case and has no leading dot.
-                    For i As Integer = 0 To AppGlobals.StartupArgs.Length - 1
-                        If strFile.ToLower.EndsWith("." + AppGlobals.StartupArgs(i)) Then
-                            blnIsInvalidFileExtension = True
-                            intIgnoredFiles += 1
+                        ' The lower-cased path is compared with "." plus each entry. An entry only
+                        ' matches when it is lower case and has no leading dot.
+                        For i As Integer = 0 To AppGlobals.StartupArgs.Length - 1
+                            If strFile.ToLower.EndsWith("." + AppGlobals.StartupArgs(i)) Then
+                                blnIsInvalidFileExtension = True
+                                intIgnoredFiles += 1
+                            End If
+                        Next
+
+                        If (blnIsInvalidFileExtension) Then
+                            Continue For
                         End If
-                    Next
-
-                    If (blnIsInvalidFileExtension) Then
-                        Continue For
                     End If
+
+                    ' The filename doesn't end with one of our extensions
+                    Dim lvi As New ListViewItem(strFile)
+
+                    ' Every item gets a second sub-item here because btnGo_Click writes the count into
+                    ' SubItems(1). Paths already in the list are not filtered out, so a file added
+                    ' twice is processed twice.
+                    lvi.SubItems.Add(String.Empty)
+
+                    lstFiles.Items.Add(lvi)
                 End If
-
-                ' The filename doesn't end with one of our extensions
-                Dim lvi As New ListViewItem(strFile)
-
-                ' Every item gets a second sub-item here because btnGo_Click writes the count into
-                ' SubItems(1). Paths already in the list are not filtered out, so a file added
-                ' twice is processed twice.
-                lvi.SubItems.Add(String.Empty)
-
-                lstFiles.Items.Add(lvi)
-            End If
-        Next
-
-        Me.lstFiles.EndUpdate()
+            Next
+        Finally
+            Me.lstFiles.EndUpdate()
+        End Try
 
         AppGlobals.Counter += intIgnoredFiles
         intAddedFiles += strFiles.Length - intIgnoredFiles
@@ -510,17 +512,19 @@ Partial Public Class frmMain
 
         Dim intItemsAdded As Integer
 
-        intItemsAdded = Me.AddFiles(CType(e.Data.GetData(DataFormats.FileDrop), String()))
+        Try
+            intItemsAdded = Me.AddFiles(CType(e.Data.GetData(DataFormats.FileDrop), String()))
 
-        ' *** Make sure this control gets the focus
-        Me.lstFiles.Focus()
+            ' *** Make sure this control gets the focus
+            Me.lstFiles.Focus()
 
-        ' Update file counter title
-        UpdateFileCount()
+            ' Update file counter title
+            UpdateFileCount()
 
-        MsgBox(CStr(intItemsAdded) + " file(s) added.." & vbCrLf & CStr(AppGlobals.Counter) + " object(s) were ignored.", MsgBoxStyle.Information, "File(s) Added")
-
-        Me.Cursor = Cursors.Default
+            MsgBox(CStr(intItemsAdded) + " file(s) added.." & vbCrLf & CStr(AppGlobals.Counter) + " object(s) were ignored.", MsgBoxStyle.Information, "File(s) Added")
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub lst_E_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFiles.DragEnter

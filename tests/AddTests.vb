@@ -57,6 +57,20 @@ Public Class AddTests
                 main.lstFiles.Items.Clear()
                 Assert.Equal(4, main.AddFiles(dropped))
                 Assert.Equal(4, main.lstFiles.Items.Count)
+
+                ' Root reads any folder, so the drop of a folder holding an unreadable one is made as nobody.
+                Dim locked As String = Ui.Folder("sub/e.txt", "")
+                Process.Start("chmod", "000 " & Path.Combine(locked, "sub")).WaitForExit()
+                Dim seteuid As MethodInfo = Type.GetType("Mono.Unix.Native.Syscall, Mono.Posix, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756").GetMethod("seteuid")
+                seteuid.Invoke(Nothing, {65534UI})
+                Try
+                    Ui.Raise(main, "lst_E_DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {locked}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                Catch ex As TargetInvocationException
+                Finally
+                    seteuid.Invoke(Nothing, {0UI})
+                End Try
+                Assert.Equal(Cursors.Default, main.Cursor)
+                Assert.False(CBool(GetType(ListView).GetField("updating", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main.lstFiles)))
             End Sub)
         Assert.Equal({"File(s) Added"}, captions)
     End Sub
