@@ -22,7 +22,7 @@ Public Class frmOptions
 
         ' Stored as one comma-separated string, for example ".txt,.log". An extension containing a
         ' comma would split into two on reload.
-        Dim extensions() As String = AppGlobals.Settings.Opt(AppSettings.Name.FileExtensionsToIgnore).Split(","c)
+        Dim extensions() As String = AppGlobals.Settings.Opt(AppSettings.Name.FileExtensionsToIgnore).Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
 
         If Not IsNothing(extensions) Then
 
@@ -97,6 +97,12 @@ Public Class frmOptions
 
                 MsgBox("The file extension '" & e.Label.Trim.ToLower & "' has already been added", MsgBoxStyle.Exclamation)
                 e.CancelEdit = True
+
+            Else
+
+                ' Stored trimmed and lower-cased, as Add stores it, for ItemInList.
+                e.CancelEdit = True
+                Me.lstFileExtensions.Items(e.Item).Text = e.Label.Trim.ToLower
 
             End If
 

@@ -55,9 +55,24 @@ Public Class OptionsTests
                     End Sub)
                 Assert.Equal(".exe,.log", AppGlobals.Settings.Opt(AppSettings.Name.FileExtensionsToIgnore))
                 Assert.Equal("0", AppGlobals.Settings.Opt(AppSettings.Name.DefaultClickAction))
+
+                ShowOptions(main.mnuOptions,
+                    Sub(options)
+                        For Each item As ListViewItem In options.lstFileExtensions.Items
+                            item.Selected = True
+                        Next
+                        options.btnAddFileExtension.Text = "Remove"
+                        options.btnAddFileExtension.PerformClick()
+                        options.btnOK.PerformClick()
+                    End Sub)
+                ShowOptions(main.mnuOptions,
+                    Sub(options)
+                        shown.Add(CStr(options.lstFileExtensions.Items.Count))
+                        options.btnCancel.PerformClick()
+                    End Sub)
             End Sub, DialogResult.Yes)
-        Assert.Equal({".dll", ".exe", "2", ".exe", ".log"}, shown)
-        Assert.Equal(3, captions.Count)
+        Assert.Equal({".dll", ".exe", "2", ".exe", ".log", "0"}, shown)
+        Assert.Equal(4, captions.Count)
     End Sub
 
     <Fact>
