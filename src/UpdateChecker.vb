@@ -22,7 +22,7 @@ Public NotInheritable Class UpdateChecker
         Dim URLs() As String = {ResourceStrings.GetString(478750895), ResourceStrings.GetString(478750878)}
 
         If e.Argument > 0 Then
-            Threading.Thread.Sleep(e.Argument)
+            Threading.Thread.Sleep(e.Argument * 1000)
         End If
 
         ' Loop until you find the file

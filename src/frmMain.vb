@@ -992,7 +992,7 @@ Partial Public Class frmMain
                     strInfoMsg = ResourceStrings.GetString(478749099)
             End Select
 
-            If MsgBox(strInfoMsg, MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+            If MsgBox(strInfoMsg, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 blnStop = True
             End If
         ElseIf (Me.btnGo.Text = "Working..") Then
