@@ -1,6 +1,6 @@
 Module AppGlobals
     Public Settings As AppSettings
-    Public StartupArgs As String()
+    Public IgnoredExtensions As String()
     Public Counter As Integer = 0
 
     ''' <summary>

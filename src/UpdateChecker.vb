@@ -58,21 +58,21 @@ Public NotInheritable Class UpdateChecker
     End Sub
 
     Private Shared Sub bwUpdater_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles bwUpdater.RunWorkerCompleted
-        Dim UpdateFound As Boolean = e.Result
+        Dim OK As Boolean = e.Result
 
-        If UpdateFound = True Then
+        If OK = True Then
             Beep()
-            UpdateFound = MsgBox(My.Application.Info.Title & ResourceStrings.GetString(478750764) & LatestVersion & ResourceStrings.GetString(478750779), MsgBoxStyle.Question Or MsgBoxStyle.YesNo, ResourceStrings.GetString(478751215)) = MsgBoxResult.No
+            OK = MsgBox(My.Application.Info.Title & ResourceStrings.GetString(478750764) & LatestVersion & ResourceStrings.GetString(478750779), MsgBoxStyle.Question Or MsgBoxStyle.YesNo, ResourceStrings.GetString(478751215)) = MsgBoxResult.No
 
-            If UpdateFound = False Then
+            If OK = False Then
                 Dim SaveInPath As String
 
                 Try
                     ' Try and save to app data folder
                     SaveInPath = My.Computer.FileSystem.GetParentPath(Settings.Opt(AppSettings.Name.Update_SaveFile))
 
-                    UpdateFound = Directory.Exists(SaveInPath)
-                    If UpdateFound = True Then
+                    OK = Directory.Exists(SaveInPath)
+                    If OK = True Then
                         dlgSave.InitialDirectory = SaveInPath
                     End If
                 Catch
@@ -82,9 +82,9 @@ Public NotInheritable Class UpdateChecker
                 dlgSave.Filter = ResourceStrings.GetString(478751223)
 
                 Try
-                    UpdateFound = (dlgSave.ShowDialog = Windows.Forms.DialogResult.OK)
+                    OK = (dlgSave.ShowDialog = Windows.Forms.DialogResult.OK)
 
-                    If UpdateFound = True Then
+                    If OK = True Then
                         SavedTo = dlgSave.FileName
                         Settings.SaveOption(AppSettings.Name.Update_SaveFile, dlgSave.FileName)
                         My.Computer.Network.DownloadFile(DownloadLink, dlgSave.FileName, String.Empty, String.Empty, True, 30000, True)

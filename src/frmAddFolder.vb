@@ -36,10 +36,10 @@ Public Class frmAddFolder
             Return
         End If
 
-        ' A pattern is refused when its lowercased text ends with a dot plus any StartupArgs
+        ' A pattern is refused when its lowercased text ends with a dot plus any IgnoredExtensions
         ' entry, e.g. "*.exe" against "exe".
-        For i = 0 To AppGlobals.StartupArgs.Length - 1
-            OK = Me.TxtFilePattern.Text.ToLower.EndsWith("." & AppGlobals.StartupArgs(i))
+        For i = 0 To AppGlobals.IgnoredExtensions.Length - 1
+            OK = Me.TxtFilePattern.Text.ToLower.EndsWith("." & AppGlobals.IgnoredExtensions(i))
 
             If OK Then
                 MsgBox("File extension not allowed", MsgBoxStyle.Exclamation, "Folder does not exists")

@@ -111,7 +111,7 @@ Partial Public Class frmMain
         AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.FileExtensionsToIgnore, "*.exe;*.dll")
         AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.IgnoreFileExtensions, CStr(True))
         ' The ignore list is read once here. AddFiles compares against this copy.
-        AppGlobals.StartupArgs = AppGlobals.FileExtensionsArray()
+        AppGlobals.IgnoredExtensions = AppGlobals.FileExtensionsArray()
         ' The Mode setting is stored as a combo index. Setting SelectedIndex here raises
         ' SelectedIndexChanged, which sets gModeStatus and gives btnGo a caption its click handler
         ' recognises. The designer caption "&Go!" matches no branch there.
@@ -284,7 +284,7 @@ Partial Public Class frmMain
     Public Function AddFiles(ByRef strFiles() As String) As Integer
 
         Dim intAddedFiles As Integer
-        Dim btmp As Boolean = CBool(AppGlobals.Settings.Opt(AppSettings.Name.IgnoreFileExtensions))
+        Dim blnIgnoreExtensions As Boolean = CBool(AppGlobals.Settings.Opt(AppSettings.Name.IgnoreFileExtensions))
         Dim intIgnoredFiles As Integer = 0
 
         ' ...add them to our array
@@ -301,13 +301,13 @@ Partial Public Class frmMain
                 Else
                     ' We can add individual files
                     ' ... check to see if we need to ignore file
-                    If (btmp) Then
+                    If (blnIgnoreExtensions) Then
                         Dim blnIsInvalidFileExtension As Boolean = False
 
                         ' The lower-cased path is compared with "." plus each entry. An entry only
                         ' matches when it is lower case and has no leading dot.
-                        For i As Integer = 0 To AppGlobals.StartupArgs.Length - 1
-                            If strFile.ToLower.EndsWith("." + AppGlobals.StartupArgs(i)) Then
+                        For i As Integer = 0 To AppGlobals.IgnoredExtensions.Length - 1
+                            If strFile.ToLower.EndsWith("." + AppGlobals.IgnoredExtensions(i)) Then
                                 blnIsInvalidFileExtension = True
                                 intIgnoredFiles += 1
                             End If
@@ -483,7 +483,7 @@ Partial Public Class frmMain
         ' DefaultClickAction values: 0 shows details, 1 opens in Notepad, 2 opens in WordPad. Any
         ' other value does nothing. The default created at load is 1.
         If CStr(strDefaultAction) = CStr(0) Then
-            Me.mnuFiles_ViewErrors_Click(Me, Nothing)
+            Me.mnuShowDetails_Click(Me, Nothing)
 
         ElseIf strDefaultAction = CStr(1) Then
             Me.mnuOpenWithNotepad_Click(Me, Nothing)
@@ -552,7 +552,7 @@ Partial Public Class frmMain
             Me.mnuOpenWithWordpad.Enabled = True
             Me.mnuShowDetails.Enabled = False
 
-            ' Check if we have an item with an error
+            ' Check if the item has details
             If Not IsNothing(Me.lstFiles.SelectedItems(0).Tag) Then
                 If Me.lstFiles.SelectedItems(0).Tag <> String.Empty Then
                     Me.mnuShowDetails.Enabled = True
@@ -587,7 +587,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "VIEW ERRORS"
-    Private Sub mnuFiles_ViewErrors_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShowDetails.Click
+    Private Sub mnuShowDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShowDetails.Click
         ' The Tag holds the per-match position entries written by btnGo_Click. It is Nothing for
         ' files not processed since the last reset.
         If Me.lstFiles.SelectedItems(0).Tag Is Nothing Then
@@ -1020,7 +1020,7 @@ Partial Public Class frmMain
                     lvi.ImageIndex = -1
                 End If
 
-                ' ... Reset tag error value
+                ' ... Reset tag details value
                 If Not IsNothing(lvi.Tag) Then
                     lvi.Tag = Nothing
                 End If

@@ -56,7 +56,7 @@ Public Class frmOptions
         AppGlobals.Settings.SaveOption(AppSettings.Name.IgnoreFileExtensions, CStr(Me.chkIgnoreFileExtensions.Checked))
 
         ' Runs after all three values are written.
-        AppGlobals.StartupArgs = AppGlobals.FileExtensionsArray()
+        AppGlobals.IgnoredExtensions = AppGlobals.FileExtensionsArray()
 
         Me.Cursor = Cursors.Default
 
@@ -136,10 +136,10 @@ Public Class frmOptions
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handles the button's TextChanged event. The button text is the mode
-    ''' flag ("Add" or "Remove"), and the image is swapped here to follow it.
+    ''' The button text is the mode flag ("Add" or "Remove"), and the image is swapped here to
+    ''' follow it.
     ''' </summary>
-    Private Sub txtFileextension_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddFileExtension.TextChanged
+    Private Sub btnAddFileExtension_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddFileExtension.TextChanged
 
         Dim buttonText As String = Me.btnAddFileExtension.Text.ToLower
 
@@ -247,10 +247,10 @@ Public Class frmOptions
 
         For i As Integer = 0 To Me.lstFileExtensions.Items.Count - 1
 
-            Dim listItemValue As String = item.Trim.ToLower
-            Dim value As String = Me.lstFileExtensions.Items(i).Text
+            Dim itemValue As String = item.Trim.ToLower
+            Dim listItemValue As String = Me.lstFileExtensions.Items(i).Text
 
-            If listItemValue = value Then
+            If itemValue = listItemValue Then
                 returnedValue = True
                 Exit For
             End If
