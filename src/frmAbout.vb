@@ -27,7 +27,7 @@ Public Class frmAbout
         ' throws.
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim p As Process = System.Diagnostics.Process.Start("http://www.alphaleonis.com")
+            Process.Start("http://www.alphaleonis.com")
         Catch ex As Exception
             MsgBox("Could not open the default web browser: " & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -38,7 +38,7 @@ Public Class frmAbout
         Me.Cursor = Cursors.WaitCursor
         Try
             ' Starting a file path opens it in the program associated with .txt files.
-            Dim p As Process = System.Diagnostics.Process.Start(Application.StartupPath & "\ReadMe.txt")
+            Process.Start(Application.StartupPath & "\ReadMe.txt")
         Catch ex As Exception
             MsgBox("Could not load ReadMe.txt: " & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -48,7 +48,7 @@ Public Class frmAbout
     Private Sub lblVersionHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VersionHistoryLabel.Click
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim p As Process = System.Diagnostics.Process.Start(Application.StartupPath & "\Version history.txt")
+            Process.Start(Application.StartupPath & "\Version history.txt")
         Catch ex As Exception
             MsgBox("Could not load Version history.txt: " & ex.Message, MsgBoxStyle.Critical)
         End Try

@@ -19,7 +19,6 @@ Public Class frmAddFolder
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        Dim Result As MsgBoxResult
         Dim OK As Boolean
         Dim i As Integer
         Dim NumberOfFilesAdded As Integer
@@ -28,7 +27,7 @@ Public Class frmAddFolder
         OK = Not System.IO.Directory.Exists(Me.TxtFolder.Text)
 
         If OK Then
-            Result = MsgBox("Folder does not exists.", MsgBoxStyle.Exclamation, "Folder does not exists")
+            MsgBox("Folder does not exists.", MsgBoxStyle.Exclamation, "Folder does not exists")
 
             Me.TxtFolder.SelectAll()
             Me.TxtFolder.Focus()
@@ -82,11 +81,11 @@ Public Class frmAddFolder
             AppGlobals.Settings.SaveOption(AppSettings.Name.AddFolder_FilePattern, Me.TxtFilePattern.Text)
             AppGlobals.Settings.SaveOption(AppSettings.Name.AddFolder_IncludeSubFolders, Me.ChkIncludeSubfolders.Checked)
 
-            Result = MsgBox(Format(NumberOfFilesAdded, "0") & " files was added." & vbCrLf _
+            MsgBox(Format(NumberOfFilesAdded, "0") & " files was added." & vbCrLf _
                           & Format(AppGlobals.Counter, "0") & " files in total was found." _
                           , MsgBoxStyle.Information, "Folder and files added")
         Catch ex As Exception
-            Result = MsgBox("Error: " & ex.Message & vbCrLf, MsgBoxStyle.Critical)
+            MsgBox("Error: " & ex.Message & vbCrLf, MsgBoxStyle.Critical)
 
         End Try
 

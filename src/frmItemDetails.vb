@@ -28,11 +28,8 @@ Public Class frmItemDetails
     End Sub
 
     Private Sub CheckFormLocation()
-        Dim L As Integer = Me.Left
-        Dim W As Integer = L + Width
-        If W > My.Computer.Screen.WorkingArea.Width Then Left = My.Computer.Screen.WorkingArea.Width - Width
-        Dim H As Integer = Top + Height
-        If H > My.Computer.Screen.WorkingArea.Height Then Top = My.Computer.Screen.WorkingArea.Height - Height
+        If Me.Left + Width > My.Computer.Screen.WorkingArea.Width Then Left = My.Computer.Screen.WorkingArea.Width - Width
+        If Top + Height > My.Computer.Screen.WorkingArea.Height Then Top = My.Computer.Screen.WorkingArea.Height - Height
         ' Runs after the right and bottom clamps, so an oversized form keeps its top-left corner
         ' visible.
         If Me.Left < My.Computer.Screen.WorkingArea.Left Then Me.Left = My.Computer.Screen.WorkingArea.Left

@@ -56,17 +56,13 @@ Partial Public Class frmMain
     ''' left and top.
     ''' </summary>
     Private Sub KeepInScreen()
-        Dim intTemp As Integer
-
         ' Width
-        intTemp = Me.Left + Me.Width
-        If (intTemp > Screen.PrimaryScreen.WorkingArea.Width) Then
+        If (Me.Left + Me.Width > Screen.PrimaryScreen.WorkingArea.Width) Then
             Me.Left = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
         End If
 
         ' Height
-        intTemp = Me.Top + Me.Height
-        If (intTemp > Screen.PrimaryScreen.WorkingArea.Height) Then
+        If (Me.Top + Me.Height > Screen.PrimaryScreen.WorkingArea.Height) Then
             Me.Top = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
         End If
 
@@ -140,7 +136,7 @@ Partial Public Class frmMain
     Private Sub frmMain_E_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Are we processing?
         If Me.blnProcessing Then
-            Dim result As MsgBoxResult = MsgBox(ResourceStrings.GetString(478755664), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478755610))
+            MsgBox(ResourceStrings.GetString(478755664), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478755610))
 
             e.Cancel = True
         Else
@@ -178,8 +174,7 @@ Partial Public Class frmMain
 
     Public Sub ShowSaveDlg()
         Dim mySaveFileDialog As New SaveFileDialog
-        Dim TheResult As System.Windows.Forms.DialogResult
-        TheResult = mySaveFileDialog.ShowDialog()
+        mySaveFileDialog.ShowDialog()
     End Sub
 
 #Region "File Exit"
@@ -197,10 +192,9 @@ Partial Public Class frmMain
 
 #Region "Tools Menu - Options"
     Private Sub mnuOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOptions.Click
-        Dim dr As Windows.Forms.DialogResult
         Me.Cursor = Cursors.WaitCursor
 
-        dr = frmOptions.ShowDialog
+        frmOptions.ShowDialog()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -208,10 +202,9 @@ Partial Public Class frmMain
 
 #Region "Help Menu - About"
     Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
-        Dim dr As Windows.Forms.DialogResult
 
         Me.Cursor = Cursors.WaitCursor
-        dr = frmAbout.ShowDialog
+        frmAbout.ShowDialog()
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -244,7 +237,7 @@ Partial Public Class frmMain
     Private Sub dlgOpen_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dlgOpen.FileOk
         ' More than 500 files cancels the OK, so the dialog stays open for a new selection.
         If Me.dlgOpen.FileNames.Length > 500 Then
-            Dim result As MsgBoxResult = MsgBox(ResourceStrings.GetString(478756032), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478755914))
+            MsgBox(ResourceStrings.GetString(478756032), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478755914))
 
             e.Cancel = True
         End If
@@ -253,10 +246,9 @@ Partial Public Class frmMain
 
 #Region "ADD FOLDER"
     Private Sub mnuAdd_Folder_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAdd_Folder.Click
-        Dim dr As Windows.Forms.DialogResult
         Me.Cursor = Cursors.WaitCursor
 
-        dr = frmAddFolder.ShowDialog
+        frmAddFolder.ShowDialog()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -381,7 +373,7 @@ Partial Public Class frmMain
     Private Sub mnuFiles_Remove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbRemoveFiles.ButtonClick
         ' Remove file(s) from listview.
         If Me.lstFiles.Items.Count = 0 Then
-            Dim result As MsgBoxResult = MsgBox(ResourceStrings.GetString(478755929), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478755901))
+            MsgBox(ResourceStrings.GetString(478755929), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478755901))
         ElseIf Me.lstFiles.SelectedItems.Count = 0 Then
             ' With items in the list but none selected, Remove acts as Clear List, which asks for
             ' its own confirmation.
@@ -591,9 +583,7 @@ Partial Public Class frmMain
         ' The Tag holds the per-match position entries written by btnGo_Click. It is Nothing for
         ' files not processed since the last reset.
         If Me.lstFiles.SelectedItems(0).Tag Is Nothing Then
-            Dim intMsgBoxResult As MsgBoxResult
-
-            intMsgBoxResult = MsgBox(ResourceStrings.GetString(478756214), MsgBoxStyle.Information, vbNullString)
+            MsgBox(ResourceStrings.GetString(478756214), MsgBoxStyle.Information, vbNullString)
             Exit Sub
         End If
 
@@ -622,7 +612,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub mnuOpenWithNotepad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpenWithNotepad.Click
         Try
-            Dim proc As Process = Process.Start(ResourceStrings.GetString(478756135), ResourceStrings.GetString(478756149) + Me.lstFiles.SelectedItems(0).Text + ResourceStrings.GetString(478756149))
+            Process.Start(ResourceStrings.GetString(478756135), ResourceStrings.GetString(478756149) + Me.lstFiles.SelectedItems(0).Text + ResourceStrings.GetString(478756149))
         Catch ex As Exception
             MsgBox(ResourceStrings.GetString(478756109) + ex.Message)
         End Try
@@ -632,7 +622,7 @@ Partial Public Class frmMain
 #Region "OPEN WITH WORDPAD"
     Private Sub mnuOpenWithWordpad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpenWithWordpad.Click
         Try
-            Dim proc As Process = Process.Start(ResourceStrings.GetString(478756578), ResourceStrings.GetString(478756149) + Me.lstFiles.SelectedItems(0).Text + ResourceStrings.GetString(478756149))
+            Process.Start(ResourceStrings.GetString(478756578), ResourceStrings.GetString(478756149) + Me.lstFiles.SelectedItems(0).Text + ResourceStrings.GetString(478756149))
         Catch ex As Exception
             MsgBox(ResourceStrings.GetString(478756592) + ex.Message)
         End Try
@@ -751,12 +741,12 @@ Partial Public Class frmMain
         If (Me.btnGo.Text = "&Demo") Or (Me.btnGo.Text = "&Replace") Then
             ' Check to see input
             If Me.lstFiles.Items.Count = 0 Then
-                Dim result As MsgBoxResult = MsgBox(ResourceStrings.GetString(478756565), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478756488))
+                MsgBox(ResourceStrings.GetString(478756565), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478756488))
                 Exit Sub
             End If
 
             If Me.txtFind.Text = String.Empty Then
-                Dim result As MsgBoxResult = MsgBox(ResourceStrings.GetString(478756505), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478756431))
+                MsgBox(ResourceStrings.GetString(478756505), MsgBoxStyle.Exclamation, ResourceStrings.GetString(478756431))
                 Me.txtFind.Focus()
                 Exit Sub
             End If
@@ -1106,7 +1096,7 @@ Partial Public Class frmMain
 
         ' Opens the Options dialog on its first tab.
         frmOptions.TabControl1.SelectedIndex = 0
-        Dim dr As Windows.Forms.DialogResult = frmOptions.ShowDialog
+        frmOptions.ShowDialog()
 
         Me.Cursor = Cursors.Default
     End Sub

@@ -171,7 +171,7 @@ Public Class frmOptions
 
                 If Me.txtFileExtension.Text.Trim = String.Empty Then
 
-                    result = MsgBox("Please enter a file extension then click Add", MsgBoxStyle.Information)
+                    MsgBox("Please enter a file extension then click Add", MsgBoxStyle.Information)
                     Me.txtFileExtension.Focus()
 
                 Else
