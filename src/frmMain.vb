@@ -84,7 +84,7 @@ Partial Public Class frmMain
         ' Add files view icons
         Me.imgList_Files.Images.Add(Icons.iconDirOpen)
         Me.imgList_Files.Images.Add(Icons.iconError)
-        frmAbout.IconBox.Image = CType(Icons.iconFCR.ToBitmap, System.Drawing.Image)
+        frmAbout.IconBox.Image = Icons.iconFCR.ToBitmap
 
         Try
             ' Without settings the form cannot run, so a failure here ends the application.
@@ -95,8 +95,8 @@ Partial Public Class frmMain
         End Try
 
         '# Initialise options
-        AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.Mode, CStr(0))
-        AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.DefaultClickAction, CStr(1))
+        AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.Mode, "0")
+        AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.DefaultClickAction, "1")
         AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.FindText, String.Empty)
         AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.ReplaceText, String.Empty)
         AppGlobals.Settings.CreateDefaultOption(AppSettings.Name.AddFolder_LastFolder, String.Empty)
@@ -405,7 +405,7 @@ Partial Public Class frmMain
 
     Private Sub mnuFiles_ClearList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRemove_ClearList.Click
         ' Clear file list
-        If MsgBox(ResourceStrings.GetString(478756312), CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Clear List") = MsgBoxResult.No Then
+        If MsgBox(ResourceStrings.GetString(478756312), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Clear List") = MsgBoxResult.No Then
             Return  ' Cancel
         End If
 
@@ -474,12 +474,12 @@ Partial Public Class frmMain
 
         ' DefaultClickAction values: 0 shows details, 1 opens in Notepad, 2 opens in WordPad. Any
         ' other value does nothing. The default created at load is 1.
-        If CStr(strDefaultAction) = CStr(0) Then
+        If strDefaultAction = "0" Then
             Me.mnuShowDetails_Click(Me, Nothing)
 
-        ElseIf strDefaultAction = CStr(1) Then
+        ElseIf strDefaultAction = "1" Then
             Me.mnuOpenWithNotepad_Click(Me, Nothing)
-        ElseIf strDefaultAction = CStr(2) Then
+        ElseIf strDefaultAction = "2" Then
             Me.mnuOpenWithWordpad_Click(Me, Nothing)
         End If
     End Sub
