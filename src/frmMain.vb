@@ -202,7 +202,6 @@ Partial Public Class frmMain
 
 #Region "Help Menu - About"
     Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
-
         Me.Cursor = Cursors.WaitCursor
         frmAbout.ShowDialog()
         Me.Cursor = Cursors.Default
@@ -578,7 +577,7 @@ Partial Public Class frmMain
 
 #End Region
 
-#Region "VIEW ERRORS"
+#Region "SHOW DETAILS"
     Private Sub mnuShowDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShowDetails.Click
         ' The Tag holds the per-match position entries written by btnGo_Click. It is Nothing for
         ' files not processed since the last reset.
